@@ -1169,6 +1169,21 @@ Public Class Form1
         AddOn = Not AddOn
     End Sub
 
+    Private Sub UFOtimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' Sub New registers this handler. SetUFOtimer arms the next wait once this saucer is gone.
+        UFOtimer.Enabled = False
+        UFOtimer.Stop()
+        ' The saucer crosses between the score line and the formation's TopLine of 70.
+        Saucer = New Point(ScreenLeft - Border, 40)
+        SaucerFlying = True
+        My.Computer.Audio.Stop()
+        My.Computer.Audio.Play(My.Resources.Saucer1, AudioPlayMode.Background)
+        SoundTimer.Enabled = True
+        SoundTimer.Start()
+        UFOmoveTimer.Enabled = True
+        UFOmoveTimer.Start()
+    End Sub
+
     Private Sub UFOmoveTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UFOmoveTimer.Tick
         UndrawRectangle(Saucer.X, Saucer.Y, SaucerImage.Width, SaucerImage.Height)
         Saucer.X = Saucer.X + 8 'if it changed directions just change this.
