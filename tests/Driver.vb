@@ -87,6 +87,19 @@ Module Driver
         Tick(Game.MyMissileTimer)
     End Sub
 
+    ''' <summary>Shoots invaders in order, ten to a row from the top left: kills First to Last.</summary>
+    Sub ShootInOrder(ByVal Game As Form1, ByVal First As Integer, ByVal Last As Integer)
+        For Kill As Integer = First To Last
+            Shoot(Game, Kill \ 10, Kill Mod 10)
+        Next
+    End Sub
+
+    Sub CloseAll()
+        For Each Open As Form In Application.OpenForms.Cast(Of Form).ToList
+            Open.Close()
+        Next
+    End Sub
+
     Function ReadScreen(ByVal Form As Form, ByVal Area As Rectangle) As Bitmap
         Dim Shot As New Bitmap(Area.Width, Area.Height)
         Using G As Graphics = Graphics.FromImage(Shot)

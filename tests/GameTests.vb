@@ -9,9 +9,7 @@ Public Class GameTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each Open As Form In Application.OpenForms.Cast(Of Form).ToList
-            Open.Close()
-        Next
+        CloseAll()
     End Sub
 
     Private Function Cannon() As Point
@@ -139,18 +137,12 @@ Public Class GameTests
 
     <Fact>
     Public Sub FewerInvadersMarchFaster()
-        For Kill As Integer = 0 To 40
-            Shoot(Game, Kill \ 10, Kill Mod 10)
-        Next
+        ShootInOrder(Game, 0, 40)
         Assert.Equal(6, Field("Increment"))
         SetField(Game, "Increment", -6)
-        For Kill As Integer = 41 To 44
-            Shoot(Game, Kill \ 10, Kill Mod 10)
-        Next
+        ShootInOrder(Game, 41, 44)
         Assert.Equal(-11, Field("Increment"))
-        For Kill As Integer = 45 To 48
-            Shoot(Game, Kill \ 10, Kill Mod 10)
-        Next
+        ShootInOrder(Game, 45, 48)
         Assert.Equal(-20, Field("Increment"))
         Dim Before As Integer = Invaders(Game)(4, 9).X
         Tick(Game.InvTimer)
@@ -257,9 +249,7 @@ Public Class GameTests
 
     <Fact>
     Public Sub ClearingAWaveStartsTheNextLevelLowerDown()
-        For Kill As Integer = 0 To 49
-            Shoot(Game, Kill \ 10, Kill Mod 10)
-        Next
+        ShootInOrder(Game, 0, 49)
         Assert.True(Game.ReadyLbl.Visible)
         Assert.Equal("Get ready for level 2", Game.ReadyLbl.Text)
         Assert.True(Game.LevelTimer.Enabled)
@@ -272,9 +262,7 @@ Public Class GameTests
         Assert.Equal(3, Field("Lives"))
 
         SetField(Game, "MaxMissiles", 5)
-        For Kill As Integer = 0 To 49
-            Shoot(Game, Kill \ 10, Kill Mod 10)
-        Next
+        ShootInOrder(Game, 0, 49)
         Assert.Equal(5, Field("MaxMissiles"))
         Assert.Equal("Get ready for level 3", Game.ReadyLbl.Text)
     End Sub

@@ -12,9 +12,7 @@ Public Class TitleScreenTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each Open As Form In Application.OpenForms.Cast(Of Form).ToList
-            Open.Close()
-        Next
+        CloseAll()
     End Sub
 
     Private Shared Function Ranking() As String
