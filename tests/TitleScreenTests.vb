@@ -56,8 +56,10 @@ Public Class TitleScreenTests
     Public Sub TheProgramOpensOnTheTitleScreenAndStartOpensAGame()
         Dim Seen As New List(Of String)
         Dim Player As New Timer With {.Interval = 300}
+        Dim Ticks As Integer = 0
         AddHandler Player.Tick,
             Sub()
+                Ticks += 1
                 Dim Title As Splash = OpenSplash()
                 Dim Game As Form1 = Application.OpenForms.OfType(Of Form1).SingleOrDefault
                 If Title IsNot Nothing Then
@@ -68,7 +70,8 @@ Public Class TitleScreenTests
                     Seen.Add(Game.Name)
                     Game.Close()
                 End If
-                If Seen.Count > 8 Then Player.Stop()
+                ' A program that does not end when it should fails the test rather than hang it.
+                If Ticks Mod 20 = 0 Then Application.ExitThread()
             End Sub
         ' Closing the title screen with no game open ends the program.
         Player.Start()
