@@ -109,9 +109,6 @@ Module Driver
     End Function
 
     Function OpenSplash() As Splash
-        For Each Open As Form In Application.OpenForms
-            If TypeOf Open Is Splash Then Return CType(Open, Splash)
-        Next
-        Return Nothing
+        Return Application.OpenForms.OfType(Of Splash).SingleOrDefault
     End Function
 End Module

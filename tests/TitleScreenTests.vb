@@ -28,8 +28,7 @@ Public Class TitleScreenTests
 
     ''' <summary>Starts a game from the title screen and loses it with the given score.</summary>
     Private Shared Function LoseWith(ByVal Points As Integer) As Splash
-        Dim Title As New Splash
-        Title.Show()
+        Dim Title As Splash = TitleAfter(0)
         Dim Game As Form1 = StartFrom(Title)
         Assert.True(Title.IsDisposed)
         Score = Points
