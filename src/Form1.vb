@@ -268,12 +268,14 @@ Public Class Form1
         Dim g As Graphics
         g = CreateGraphics()
         g.DrawImage(Pic, X, Y)
+        g.Dispose()
     End Sub
     Private Sub UndrawRectangle(ByVal X As Integer, ByVal Y As Integer, ByVal Width As Integer, ByVal Height As Integer)
         Dim g As Graphics
         Dim myBrush As Brush = Brushes.Black
         g = CreateGraphics()
         g.FillRectangle(myBrush, X, Y, Width, Height)
+        g.Dispose()
     End Sub
     Private Sub UpdateLivesImage()
         Select Case Lives
@@ -633,7 +635,7 @@ Public Class Form1
         Lt.Y -= AddToTop
         'if it goes above the shield extend less
         If Lt.Y < ShieldsTop Then AddToTop -= ShieldsTop - Lt.Y
-        If Lt.Y + EndLoop > ShieldsBottom Then EndLoop = (Lt.Y + EndLoop) - ShieldsBottom
+        If Lt.Y + EndLoop > ShieldsBottom Then EndLoop = ShieldsBottom - Lt.Y + 1
         SBmp = New Bitmap(11, EndLoop)
         g2 = Graphics.FromImage(SBmp)
         BreakLoop = False
@@ -683,6 +685,7 @@ Public Class Form1
             ' screen.
             g.DrawImage(SBmp, MyMissile.X - 3, Lt.Y)
         End If
+        g.Dispose() : g2.Dispose() : SBmp.Dispose()
     End Sub
     Private Sub MoveMyMissile()
         UndrawRectangle(MyMissile.X, MyMissile.Y, MissileWidth, MissileHeight)
@@ -692,11 +695,13 @@ Public Class Form1
         Dim g As Graphics
         g = CreateGraphics()
         g.DrawImage(MyMissileImage, MMLoc)
+        g.Dispose()
     End Sub
     Private Sub DrawInvMissile(ByVal IMloc As Point) 'this is my image 3x12 90 deg turn
         Dim g As Graphics
         g = CreateGraphics()
         g.DrawImage(InvMissileImage, IMloc)
+        g.Dispose()
     End Sub
     Private Sub MoveInvMissile(ByRef TheMissile As Point)
         'draw it in a new location
@@ -870,6 +875,7 @@ Public Class Form1
             KillInvMissile(TheMissile)
         End If
 
+        g.Dispose() : g2.Dispose() : SBmp.Dispose()
     End Sub
     Private Sub IveBeenHit()
         'Check to see if the missile's within the shadow of a rectangle
@@ -1222,7 +1228,7 @@ Public Class Form1
 
         'Check top, bottom, lefft and right
 
-        If MyMissile.X - MissileWidth < Saucer.X Or MyMissile.X > Saucer.X + SaucerImage.Width - 1 Then Exit Sub
+        If MyMissile.X + MissileWidth - 1 < Saucer.X Or MyMissile.X > Saucer.X + SaucerImage.Width - 1 Then Exit Sub
         If MyMissile.Y > Saucer.Y + SaucerImage.Height Then Exit Sub
         If MyMissile.Y + MissileHeight < Saucer.Y Then Exit Sub
         ' Int(3 * Rnd() + 1) is 1 to 3, choosing 100, 200 or 300 points.

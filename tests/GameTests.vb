@@ -206,11 +206,11 @@ Public Class GameTests
         Assert.False(CBool(GetField(Game, "M1Flying")))
         Assert.Equal(Color.Black.ToArgb, ReadScreen(Game, New Rectangle(Across, Top, 3, 1)).GetPixel(1, 0).ToArgb)
 
-        ' The player's missile rises into the third shield from below and stops in it.
+        ' The player's missile rises into the third shield from below and stops in its bottom edge.
         Across = Field("S3L") + 50
         SetField(Game, "MyMissile", New Point(Across, Bottom + 15))
         SetField(Game, "MyMissileFlying", True)
-        Tick(Game.MyMissileTimer, 3)
+        Tick(Game.MyMissileTimer, 2)
         Assert.False(CBool(GetField(Game, "MyMissileFlying")))
         Assert.Equal(Color.Black.ToArgb, ReadScreen(Game, New Rectangle(Across, Bottom, 3, 1)).GetPixel(1, 0).ToArgb)
 
