@@ -585,6 +585,7 @@ Public Class Form1
                 PressingRight = False
             End If
         End If
+        g.Dispose()
     End Sub
     Private Sub MyMissileTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyMissileTimer.Tick
         If Firing And Not MyMissileFlying Then LaunchMissile()
@@ -1195,6 +1196,7 @@ Public Class Form1
         Saucer.X = Saucer.X + 8 'if it changed directions just change this.
         Dim g As Graphics = CreateGraphics()
         g.DrawImage(SaucerImage, Saucer)
+        g.Dispose()
         ' The saucer moves 8 pixels per 54 ms tick. Once past ScreenRight + Border it is cleared
         ' and the next wait begins.
         If Saucer.X > ScreenRight + Border Then
