@@ -3,7 +3,7 @@ Public Class Form1
 
 #Region " Windows Form Designer generated code "
     'The Following is used to play memorable game boys 'dum dum dum' sound
-    Friend WithEvents SP1 As New System.Media.SoundPlayer
+    Friend WithEvents MarchPlayer As New System.Media.SoundPlayer
 #End Region
 
     ''' <summary>
@@ -94,7 +94,7 @@ Public Class Form1
     Dim Saucer As Point
     Dim SaucerFlying As Boolean = False
 
-    Dim b1 As Bitmap
+    Dim ShieldImage As Bitmap
 
     Dim ReadyToDrawShields As Boolean = False
 
@@ -104,9 +104,10 @@ Public Class Form1
     End Sub
 
     Private Sub Form1_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.GotFocus
-        ' b1 and the shield positions are only set once StartGame has run.
+        ' ShieldImage and the shield positions are only set once StartGame has run.
         If Not ReadyToDrawShields Then Exit Sub
-        ' Damage is never written back to b1, so this repaint shows every shield whole again.
+        ' Damage is never written back to ShieldImage, so this repaint shows every shield whole
+        ' again.
         RenderShields()
         Dim g As Graphics = CreateGraphics()
         g.DrawImage(CannonImage, Cannon)
@@ -119,28 +120,28 @@ Public Class Form1
         PopBox.Image = Pop
         Score = 0
         Cannon.X = 100
-        SP1.Stream = My.Resources.March4
-        SP1.LoadAsync()
+        MarchPlayer.Stream = My.Resources.March4
+        MarchPlayer.LoadAsync()
         ' StartGame runs 200 ms later from StartGameTimer rather than during Load.
         StartGameTimer.Enabled = True
         StartGameTimer.Start()
     End Sub
 
     Private Sub DrawShields()
-        b1 = My.Resources.Shield2
-        b1.MakeTransparent(Color.Black)
-        ShieldWidth = b1.Width
-        ShieldHeight = b1.Height
+        ShieldImage = My.Resources.Shield2
+        ShieldImage.MakeTransparent(Color.Black)
+        ShieldWidth = ShieldImage.Width
+        ShieldHeight = ShieldImage.Height
         ' Inclusive bottom row of the shields.
-        ShieldsBottom = ShieldsTop + b1.Height - 1
+        ShieldsBottom = ShieldsTop + ShieldImage.Height - 1
         RenderShields()
     End Sub
     Private Sub RenderShields()
         Dim g As Graphics = CreateGraphics
-        g.DrawImage(b1, S1L, ShieldsTop)
-        g.DrawImage(b1, S2L, ShieldsTop)
-        g.DrawImage(b1, S3L, ShieldsTop)
-        g.DrawImage(b1, S4L, ShieldsTop)
+        g.DrawImage(ShieldImage, S1L, ShieldsTop)
+        g.DrawImage(ShieldImage, S2L, ShieldsTop)
+        g.DrawImage(ShieldImage, S3L, ShieldsTop)
+        g.DrawImage(ShieldImage, S4L, ShieldsTop)
     End Sub
 
     Private Sub Form1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
@@ -406,7 +407,7 @@ Public Class Form1
     Private Sub InvTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InvTimer.Tick
         ' SoundPlayed = True asks for the march loop to be restarted; this tick restarts it and
         ' clears the flag.
-        If SoundPlayed = True Then SoundPlayed = False : SP1.PlayLooping()
+        If SoundPlayed = True Then SoundPlayed = False : MarchPlayer.PlayLooping()
         MoveImages()
     End Sub
 
@@ -1000,7 +1001,7 @@ Public Class Form1
             If NumberOfALiens = 0 Then
                 Looping = False
                 My.Computer.Audio.Stop()
-                SP1.Stop()
+                MarchPlayer.Stop()
                 SoundPlayed = False
                 'Pause & start new level
                 InvTimer.Stop()
@@ -1296,7 +1297,7 @@ Public Class Form1
         If SaucerFlying = False And SoundPlayed = False Then
             ' Stops the march every 10 seconds unless something else has set SoundPlayed. Setting
             ' it here makes the next InvTimer tick restart the loop.
-            SP1.Stop()
+            MarchPlayer.Stop()
             SoundPlayed = True
         End If
     End Sub
