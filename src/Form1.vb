@@ -415,8 +415,8 @@ Public Class Form1
         'Move them horizontally based on 'Increment'
         'If any reach end of screen have the change direction and move down
         Dim AnImg As Image
-        Dim Ascolor As Image
-        Dim Id As Integer 'height of image
+        Dim LastImg As Image
+        Dim Ih As Integer 'height of image
         Dim Drop As Integer = 0 'don't drop
         Dim XloopNum As Integer
         Dim PastBottom As Boolean = False
@@ -428,7 +428,7 @@ Public Class Form1
         'Toggle 2 times - set images as necessary
         'at edge set the DropNow
         AnImg = iR1
-        Ascolor = iR1
+        LastImg = iR1
         ' The step is Increment - 1 to Increment + 1 pixels. With Increment = 5 that is 4 to 6;
         ' with -5 it is -6 to -4.
         XloopNum = Increment - 1 + Int(Rnd() * 3) 'how much to move this loop
@@ -451,23 +451,23 @@ Public Class Form1
                 Select Case Y
                     Case 0
                         AnImg = iR1
-                        Ascolor = NotIr1
+                        LastImg = NotIr1
                     Case 1
                         AnImg = iR2
-                        Ascolor = NotIr2
+                        LastImg = NotIr2
                     Case 2
                         AnImg = iR3
-                        Ascolor = NotIr3
+                        LastImg = NotIr3
                     Case 3
                         AnImg = iR4
-                        Ascolor = NotIr4
+                        LastImg = NotIr4
                     Case 4
                         AnImg = iR5
-                        Ascolor = NotIr5
+                        LastImg = NotIr5
                 End Select
-                Id = AnImg.Height
+                Ih = AnImg.Height
                 Dim Iw As Integer = AnImg.Width
-                UndrawRectangle(Aloc.X, Aloc.Y, Ascolor.Width, Ascolor.Height) 'may grow larger next to be sure
+                UndrawRectangle(Aloc.X, Aloc.Y, LastImg.Width, LastImg.Height) 'may grow larger next to be sure
                 'Bigger of the 2 -> Thus earlier the point of overlap will cover
                 Aloc.X = Aloc.X + XloopNum
                 Aloc.Y = Aloc.Y + Drop
@@ -475,7 +475,7 @@ Public Class Form1
                 'Draw new location
                 DrawImage(Aloc.X, Aloc.Y, AnImg)
                 'exceed bottom border
-                If Aloc.Y + Id >= TopOfCannon Then PastBottom = True
+                If Aloc.Y + Ih >= TopOfCannon Then PastBottom = True
                 If Aloc.Y > LowestY Then LowestY = Aloc.Y
                 'right end
                 If Aloc.X < ScreenLeft And Increment < 0 Or Aloc.X + Iw > ScreenRight And Increment > 0 Then
@@ -557,8 +557,8 @@ Public Class Form1
     End Sub
     Private Sub GameOver()
         'go back to splash screen
-        Dim SplaceSc As New Splash
-        SplaceSc.Show()
+        Dim SplashScreen As New Splash
+        SplashScreen.Show()
         Close()
     End Sub
     Private Sub CannonTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CannonTimer.Tick
@@ -624,12 +624,12 @@ Public Class Form1
 
         Dim EndLoop As Integer
         Dim AddToTop As Integer = DamageZone
-        Dim Lt, Lb As Point
+        Dim Lt, LtOnScreen As Point
         Dim SBmp As Bitmap
         Dim BreakLoop As Boolean = False
         Dim g2 As Graphics
         Dim sz As Size
-        Dim X1, Y2 As Integer
+        Dim FirstRow, LastRow As Integer
         'extend bottom too for hits not at the top edge of shield
         EndLoop = MissileHeight + DamageZone
         'extend the area onto the shield
@@ -648,18 +648,18 @@ Public Class Form1
         sz.Width = 11
         ' Shield damage exists only as pixels on the screen. CopyFromScreen reads back whatever is
         ' displayed at this spot, and that decides whether the shield was hit.
-        Lb = PointToScreen(Lt)
+        LtOnScreen = PointToScreen(Lt)
         'grab the portion of the screen
-        g2.CopyFromScreen(Lb.X - 3, Lb.Y, 0, 0, sz) 'copy from screen from (x,y) (0,0) to size
+        g2.CopyFromScreen(LtOnScreen.X - 3, LtOnScreen.Y, 0, 0, sz) 'copy from screen from (x,y) (0,0) to size
         'From the bottom up to the top search for an indication of an impact
         'Color it's looking for
-        Y2 = EndLoop - 1
+        LastRow = EndLoop - 1
         ' Lt starts DamageZone pixels above the missile tip, so rows DamageZone to EndLoop - 1
         ' cover the missile itself. For a 3x12 missile that is rows 8 to 19 of a 20-row snapshot.
         ' The scan runs bottom-up over columns 3 to 7.
-        X1 = DamageZone
+        FirstRow = DamageZone
         'bottom to top
-        For Y1 As Integer = Y2 To X1 Step -1
+        For Y1 As Integer = LastRow To FirstRow Step -1
             For X = 3 To 7
                 Dim MyColor As Color = SBmp.GetPixel(X, Y1)
                 If MyColor.ToArgb = -13369600 Then 'green
@@ -811,12 +811,12 @@ Public Class Form1
         Dim g As Graphics = CreateGraphics()
         ' Adds 4 to 16 pixels of damage depth for this hit, rounded to Integer.
         DamageZone2 = 4 + DamageZone * 1.5 * Rnd()
-        Dim Lt, Lb As Point
+        Dim Lt, LtOnScreen As Point
         Dim SBmp As Bitmap
         Dim BreakLoop As Boolean = False
         Dim g2 As Graphics
         Dim sz As Size
-        Dim X1, Y2, Deduct, EndLoop As Integer
+        Dim FirstRow, LastRow, Deduct, EndLoop As Integer
         Dim Y1 As Integer
 
         ' The snapshot starts 3 pixels left of the missile and is 11 wide. The scan covers columns
@@ -832,7 +832,7 @@ Public Class Form1
         Deduct = 0 'deduction when above shield
         'Deduct the portion between the top of the missile until the top of the shield
         If TheMissile.Y < ShieldsTop Then Deduct = TheMissile.Y - ShieldsTop
-        Lb = PointToScreen(Lt)
+        LtOnScreen = PointToScreen(Lt)
         'Returns the difference if any while Lt>= the ShieldsTop
         EndLoop = (TheMissile.Y + MissileHeight + DamageZone2) - ShieldsTop - 1 - Deduct
 
@@ -843,12 +843,12 @@ Public Class Form1
         BreakLoop = False
         sz.Height = EndLoop
         sz.Width = 11
-        g2.CopyFromScreen(Lb.X, Lb.Y, 0, 0, sz) 'copy from screen from (x,y) (0,0) to size
-        Y2 = EndLoop - DamageZone2 - 1
-        X1 = 0
+        g2.CopyFromScreen(LtOnScreen.X, LtOnScreen.Y, 0, 0, sz) 'copy from screen from (x,y) (0,0) to size
+        LastRow = EndLoop - DamageZone2 - 1
+        FirstRow = 0
         ' Unlike MyMissileStrike, this scans top-down and stops at the first matching row, leaving
         ' the last DamageZone2 rows unscanned.
-        For Y1 = X1 To Y2 'top to middle =or= top to bottom
+        For Y1 = FirstRow To LastRow 'top to middle =or= top to bottom
             For X = 3 To 7
                 Dim MyColor As Color = SBmp.GetPixel(X, Y1)
                 If MyColor.ToArgb = -13369600 Then 'green
@@ -1020,11 +1020,11 @@ Public Class Form1
         Return Hit
     End Function
     Private Sub DrawPop(ByVal Where As Point, ByVal Awidth As Integer, ByVal Aheight As Integer)
-        Dim Wherer As Point
+        Dim PopLocation As Point
         ' Centres the pop image over the destroyed invader's box.
-        Wherer.X = Where.X + Awidth / 2 - Pop.Width / 2
-        Wherer.Y = Where.Y + Aheight / 2 - Pop.Height / 2
-        PopBox.Location = Wherer
+        PopLocation.X = Where.X + Awidth / 2 - Pop.Width / 2
+        PopLocation.Y = Where.Y + Aheight / 2 - Pop.Height / 2
+        PopBox.Location = PopLocation
         PopBox.Visible = True
         PopBox.Refresh()
         PopTimer.Enabled = True
@@ -1071,17 +1071,17 @@ Public Class Form1
         ' M1Flying to M5Flying.
         If MissilesInFlight >= MaxMissiles Then Exit Sub
         ' Int(10 * Rnd()) gives 0 to 9, one of the ten columns.
-        Dim BottomLine As Integer = Int(10 * Rnd())
+        Dim Column As Integer = Int(10 * Rnd())
         ' An empty column skips this tick rather than trying another, so enemy fire thins as
         ' columns die.
-        If PossibleShooters(BottomLine).Y = -1 Then Exit Sub
-        LaunchInvaderMissile(PossibleShooters(BottomLine))
+        If PossibleShooters(Column).Y = -1 Then Exit Sub
+        LaunchInvaderMissile(PossibleShooters(Column))
     End Sub
 
-    Private Sub LaunchInvaderMissile(ByVal InvNum As Point)
-        Dim x, y As Integer
+    Private Sub LaunchInvaderMissile(ByVal Shooter As Point)
+        Dim ImgWidth, ImgHeight As Integer
         Dim Animg As Image = iR1
-        Select Case InvNum.Y
+        Select Case Shooter.Y
             Case 0
                 Animg = iR1
             Case 1
@@ -1094,37 +1094,37 @@ Public Class Form1
                 Animg = iR5
         End Select
         'Identify the location of the invader who launches
-        x = Animg.Width
-        y = Animg.Height
-        Dim Ys As Point
-        Ys = Invaders(InvNum.Y, InvNum.X) 'loc of invader
+        ImgWidth = Animg.Width
+        ImgHeight = Animg.Height
+        Dim LaunchPoint As Point
+        LaunchPoint = Invaders(Shooter.Y, Shooter.X) 'loc of invader
         'From that point fire, 
-        Ys.X = Ys.X + x / 2 - MissileWidth / 2 'start in center of an image
-        Ys.Y = Ys.Y + y 'start at bottom of the image
+        LaunchPoint.X = LaunchPoint.X + ImgWidth / 2 - MissileWidth / 2 'start in center of an image
+        LaunchPoint.Y = LaunchPoint.Y + ImgHeight 'start at bottom of the image
         'Draw a benign missle at the y bottom & x center
         If Not M1Flying Then
             ' The first free slot is used.
-            Imissiles(0) = Ys
+            Imissiles(0) = LaunchPoint
             M1Flying = True
         ElseIf Not M2Flying Then
-            Imissiles(1) = Ys
+            Imissiles(1) = LaunchPoint
             M2Flying = True
         ElseIf Not M3Flying Then
-            Imissiles(2) = Ys
+            Imissiles(2) = LaunchPoint
             M3Flying = True
         ElseIf Not M4Flying Then
-            Imissiles(3) = Ys
+            Imissiles(3) = LaunchPoint
             M4Flying = True
         ElseIf Not M5Flying Then
-            Imissiles(4) = Ys
+            Imissiles(4) = LaunchPoint
             M5Flying = True
 
         End If
         MissilesInFlight += 1
-        ' Ys holds the same coordinates as the slot just filled, so KillInvMissile can still find
-        ' that slot by comparing points. This catches a missile that starts already touching the
-        ' cannon or a shield.
-        checkforcollision(Ys)
+        ' LaunchPoint holds the same coordinates as the slot just filled, so KillInvMissile can still
+        ' find that slot by comparing points. This catches a missile that starts already touching
+        ' the cannon or a shield.
+        checkforcollision(LaunchPoint)
         'Then allow that to move
     End Sub
     Private Sub InvaderMissileTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InvaderMissileTimer.Tick
@@ -1164,9 +1164,9 @@ Public Class Form1
 
 
     Private Sub CannonHitTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CannonHitTimer.Tick
-        ' Static keeps AddOn between ticks, so the two hit images alternate every 250 ms.
-        Static AddOn As Boolean = True
-        If AddOn Then
+        ' Static keeps ShowHit2 between ticks, so the two hit images alternate every 250 ms.
+        Static ShowHit2 As Boolean = True
+        If ShowHit2 Then
             'sub diff between the two if bigger
             UndrawRectangle(Cannon.X, Cannon.Y, CannonHit1.Width, CannonHit1.Height)
             DrawImage(Cannon.X, Cannon.Y, CannonHit2)
@@ -1174,7 +1174,7 @@ Public Class Form1
             UndrawRectangle(Cannon.X, Cannon.Y, CannonHit2.Width, CannonHit2.Height)
             DrawImage(Cannon.X, Cannon.Y, CannonHit1)
         End If
-        AddOn = Not AddOn
+        ShowHit2 = Not ShowHit2
     End Sub
 
     Private Sub UFOtimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs)
