@@ -213,10 +213,8 @@ Public Class Form1
         iR4 = Row4Right1
         iR5 = Row5Right1
         Increment = 5
-        Dim keepgoing As Boolean = PlaceInvaders()
-
         ' A formation that cannot fit ends the program.
-        If Not keepgoing Then Application.Exit() : Exit Sub
+        If Not PlaceInvaders() Then Application.Exit() : Exit Sub
         LifeBases.Visible = True
 
         ScoreLbl.Text = Score.ToString
@@ -273,9 +271,8 @@ Public Class Form1
     End Sub
     Private Sub UndrawRectangle(ByVal X As Integer, ByVal Y As Integer, ByVal Width As Integer, ByVal Height As Integer)
         Dim g As Graphics
-        Dim myBrush As Brush = Brushes.Black
         g = CreateGraphics()
-        g.FillRectangle(myBrush, X, Y, Width, Height)
+        g.FillRectangle(Brushes.Black, X, Y, Width, Height)
         g.Dispose()
     End Sub
     Private Sub UpdateLivesImage()
@@ -302,10 +299,10 @@ Public Class Form1
         Dim Width4 As Integer = Row4Right1.Width
         Dim Width5 As Integer = Row5Right1.Width
         Dim IW As Integer = Width1
-        If Width2 > IW Then IW = Row2Right1.Width
-        If Width3 > IW Then IW = Row3Right1.Width
-        If Width4 > IW Then IW = Row4Right1.Width
-        If Width5 > IW Then IW = Row5Right1.Width
+        If Width2 > IW Then IW = Width2
+        If Width3 > IW Then IW = Width3
+        If Width4 > IW Then IW = Width4
+        If Width5 > IW Then IW = Width5
 
         'Maximum Width IW -> width of largest image
         Dim TopLine As Integer = 70
@@ -365,7 +362,6 @@ Public Class Form1
         Dim XPos As Integer
         Dim YPos As Integer
         Dim R, C As Integer
-        Dim TLoc As Point
 
         For R = 0 To 4
             For C = 0 To 9
@@ -390,9 +386,7 @@ Public Class Form1
                             Row4Left1.Height + 4 * MidSpaceY
                         NextRow = Row5Right1
                 End Select
-                TLoc.X = XPos
-                TLoc.Y = YPos
-                Invaders(R, C) = TLoc
+                Invaders(R, C) = New Point(XPos, YPos)
                 DrawImage(XPos, YPos, NextRow)
                 If R = 4 Then 'fill array for those left on bottom row
                     PossibleShooters(C).X = C
@@ -945,14 +939,12 @@ Public Class Form1
                        MyMissile.Y >= loc.Y Then
                         Hit = True
                         'Pop goes the Weasal here or in killmissile
-                        Dim LV As Point
-                        LV = Invaders(Y, X)
                         ' Y = 0 is the dead marker. Every loop over Invaders skips a zero Y, so a
                         ' live invader must never be placed at Y = 0.
                         Invaders(Y, X).Y = 0
                         'clear this image, erase missile
-                        UndrawRectangle(LV.X, LV.Y, ImgWidth, ImgHeight)
-                        DrawPop(LV, ImgWidth, ImgHeight)
+                        UndrawRectangle(loc.X, loc.Y, ImgWidth, ImgHeight)
+                        DrawPop(loc, ImgWidth, ImgHeight)
                         RemoveFromPossibleShooters(Y, X)
                         'kill missile
                         UndrawRectangle(MyMissile.X, MyMissile.Y, MissileWidth, MissileHeight)
