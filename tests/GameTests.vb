@@ -53,18 +53,18 @@ Public Class GameTests
         Tick(Game.CannonTimer)
         Assert.Equal(Start + 5, Cannon.X)
 
-        SetField(Game, "Cannon", New Point(Field("ScreenLeft"), 655))
+        SetField(Game, "Cannon", New Point(Field("ScreenLeft"), Cannon.Y))
         Tick(Game.CannonTimer)
         Assert.Equal(Field("ScreenLeft"), Cannon.X)
         Dim RightStop As Integer = Field("ScreenRight") - Field("CannonWidth")
-        SetField(Game, "Cannon", New Point(RightStop, 655))
+        SetField(Game, "Cannon", New Point(RightStop, Cannon.Y))
         Key(Game, Keys.C, True)
         Tick(Game.CannonTimer)
         Assert.Equal(RightStop, Cannon.X)
 
         Invoke(Game, "IveBeenHit")
         Assert.False(Game.CannonTimer.Enabled)
-        SetField(Game, "Cannon", New Point(RightStop - 100, 655))
+        SetField(Game, "Cannon", New Point(RightStop - 100, Cannon.Y))
         Key(Game, Keys.C, True)
         Assert.False(CBool(GetField(Game, "PressingRight")))
     End Sub
@@ -75,7 +75,7 @@ Public Class GameTests
         Tick(Game.MyMissileTimer)
         Dim Missile As Point = CType(GetField(Game, "MyMissile"), Point)
         Assert.Equal(Cannon.X + 18, Missile.X)
-        Assert.Equal(655 - 12 - 10, Missile.Y)
+        Assert.Equal(Cannon.Y - 12 - 10, Missile.Y)
         Tick(Game.MyMissileTimer)
         Assert.Equal(Missile.Y - 10, CType(GetField(Game, "MyMissile"), Point).Y)
 
@@ -151,7 +151,7 @@ Public Class GameTests
 
     <Fact>
     Public Sub AnInvaderReachingTheCannonsLineEndsTheGame()
-        Invaders(Game)(4, 2).Y = 655 - 28
+        Invaders(Game)(4, 2).Y = Cannon.Y - 28
         Tick(Game.InvTimer)
         Assert.Equal(0, Field("Lives"))
         Assert.True(Game.DeadTimer.Enabled)
@@ -171,7 +171,7 @@ Public Class GameTests
             Assert.Equal(Invaders(Game)(4, 0).Y + 28, Missile.Y)
         Next
 
-        Slots(0) = New Point(Cannon.X + 10, 655 - 20)
+        Slots(0) = New Point(Cannon.X + 10, Cannon.Y - 20)
         Tick(Game.InvaderMissileTimer)
         Assert.False(CBool(GetField(Game, "M1Flying")))
         Assert.Equal(2, Field("Lives"))
@@ -231,19 +231,19 @@ Public Class GameTests
         Dim Left As Integer = Field("S1L")
         Dim Right As Integer = Field("S1R")
         ' Enemy missiles are tested by their lowest row, the player's by their top row.
-        For Each Case1 As Object() In {
+        For Each EnemyCase As Object() In {
                 New Object() {Left - 3, Top - 11, False}, New Object() {Left - 2, Top - 11, True},
                 New Object() {Right, Top - 11, True}, New Object() {Right + 1, Top - 11, False},
                 New Object() {Left + 50, Top - 12, False}, New Object() {Left + 50, Bottom - 11, True},
                 New Object() {Left + 50, Bottom - 10, False}, New Object() {Field("S3R") + 5, Top, False}}
-            Assert.Equal(Case1(2), Invoke(Game, "CheckShieldCollision", New Point(CInt(Case1(0)), CInt(Case1(1)))))
+            Assert.Equal(EnemyCase(2), Invoke(Game, "CheckShieldCollision", New Point(CInt(EnemyCase(0)), CInt(EnemyCase(1)))))
         Next
-        For Each Case2 As Object() In {
+        For Each PlayerCase As Object() In {
                 New Object() {Right, Bottom, True}, New Object() {Right, Bottom + 1, False},
                 New Object() {Right, Top - 11, True}, New Object() {Right, Top - 12, False},
                 New Object() {Right + 1, Bottom, False}, New Object() {Field("S4L") - 2, Bottom, True}}
-            SetField(Game, "MyMissile", New Point(CInt(Case2(0)), CInt(Case2(1))))
-            Assert.Equal(Case2(2), Invoke(Game, "CheckMyMissileShieldCollision"))
+            SetField(Game, "MyMissile", New Point(CInt(PlayerCase(0)), CInt(PlayerCase(1))))
+            Assert.Equal(PlayerCase(2), Invoke(Game, "CheckMyMissileShieldCollision"))
         Next
     End Sub
 
